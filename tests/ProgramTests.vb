@@ -1,8 +1,3 @@
-Imports System.IO
-Imports System.Reflection
-Imports Xunit
-Imports App = WallpaperChangeScheduler.My
-
 ''' <summary>
 ''' One test a job, through the program's own forms and handlers.
 ''' </summary>

@@ -1,6 +1,3 @@
-Imports Xunit
-Imports App = WallpaperChangeScheduler.My
-
 ''' <summary>
 ''' startupcheck's own check of each trigger kind, given the time and the cursor that t's Tick
 ''' would give it, with t paused; and the setting of the wallpaper in its style.

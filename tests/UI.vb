@@ -1,8 +1,3 @@
-Imports System.IO
-Imports System.Threading
-Imports Xunit
-Imports App = WallpaperChangeScheduler.My
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
