@@ -23,21 +23,29 @@ Friend Module UI
     End Function
 
     ''' <summary>
-    ''' Runs a test's body on the forms' thread; fails it if it has not ended within a minute.
+    ''' Runs a test's body on the forms' thread; fails it if it has not ended within a minute, or
+    ''' at once when that thread could not start (under Mono, now and then, no display opens).
     ''' </summary>
     Public Sub OnUI(ByVal body As Action)
         If marshal Is Nothing Then
             Dim ready As New ManualResetEvent(False)
+            Dim failure As Exception = Nothing
             Dim loopThread As New Thread(Sub()
-                                             marshal = New Control()
-                                             Dim handle As IntPtr = marshal.Handle
+                                             Try
+                                                 Dim made As New Control()
+                                                 Dim handle As IntPtr = made.Handle
+                                                 marshal = made
+                                             Catch ex As Exception
+                                                 failure = ex
+                                             End Try
                                              ready.Set()
-                                             Application.Run()
+                                             If failure Is Nothing Then Application.Run()
                                          End Sub)
             loopThread.IsBackground = True
             loopThread.SetApartmentState(ApartmentState.STA)
             loopThread.Start()
             ready.WaitOne()
+            If failure IsNot Nothing Then Throw New Exception("the forms' thread did not start", failure)
         End If
         Dim result As IAsyncResult = marshal.BeginInvoke(body)
         Assert.True(result.AsyncWaitHandle.WaitOne(60000), "the test did not end within a minute")
