@@ -4,13 +4,13 @@ Public Class main
     End Sub
 
     ''' <summary>
-    ''' Rows are rebuilt in list order, so a row's index is its position in startupcheck.Changes;
-    ''' remove and edit both look entries up by row index.
+    ''' Rows are rebuilt in list order, and each row's Tag holds its entry, so that remove and edit
+    ''' find the right entry even after a column header has sorted the rows.
     ''' </summary>
     Public Sub UpdateTable()
         table.Rows.Clear()
         For Each chngobj In startupcheck.Changes
-            table.Rows.Add(chngobj.Name, chngobj.Trigger.ToString, chngobj.ImagePath)
+            table.Rows(table.Rows.Add(chngobj.Name, chngobj.Trigger.ToString, chngobj.ImagePath)).Tag = chngobj
         Next
     End Sub
 
@@ -62,10 +62,9 @@ Public Class main
     End Sub
 
     Private Sub removeB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles removeB.Click
-        ' For each row, the list entry at the row's current index is removed before the row
-        ' itself.
+        ' For each row, the list entry in the row's Tag is removed before the row itself.
         For Each row As DataGridViewRow In table.SelectedRows
-            startupcheck.Changes.RemoveAt(row.Index)
+            startupcheck.Changes.Remove(row.Tag)
             table.Rows.Remove(row)
         Next
         ' UpdateTable is not called because the rows were already removed above.
@@ -73,11 +72,12 @@ Public Class main
     End Sub
 
     Private Sub editB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles editB.Click
-        Dim args As String = startupcheck.Changes(table.SelectedRows(0).Index).Args
-        Dim name As String = startupcheck.Changes(table.SelectedRows(0).Index).Name
-        Dim imgpath As String = startupcheck.Changes(table.SelectedRows(0).Index).ImagePath
-        Dim trigger As TriggerType = startupcheck.Changes(table.SelectedRows(0).Index).Trigger
-        Dim wallstyle As WallpaperStyle = startupcheck.Changes(table.SelectedRows(0).Index).Wallstyle
+        Dim index As Integer = startupcheck.Changes.IndexOf(table.SelectedRows(0).Tag)
+        Dim args As String = startupcheck.Changes(index).Args
+        Dim name As String = startupcheck.Changes(index).Name
+        Dim imgpath As String = startupcheck.Changes(index).ImagePath
+        Dim trigger As TriggerType = startupcheck.Changes(index).Trigger
+        Dim wallstyle As WallpaperStyle = startupcheck.Changes(index).Wallstyle
         ' Only Weekly args have three parts, so three parts means a day index comes first; for
         ' example "3,14,30" is day2 index 3, time1 14, time2 30.
         If args.Split(",").Count = 3 Then
@@ -135,7 +135,7 @@ Public Class main
             End Select
             ' Replaces the entry at the same position, so the list order and the row order stay
             ' the same.
-            startupcheck.Changes(table.SelectedRows(0).Index) = New ChangeInformation(addevent.pathT.Text, addevent.styleC.SelectedIndex, trigger2, args2, addevent.nameT.Text)
+            startupcheck.Changes(index) = New ChangeInformation(addevent.pathT.Text, addevent.styleC.SelectedIndex, trigger2, args2, addevent.nameT.Text)
             SaveDatabase()
             UpdateTable()
         End If
@@ -143,7 +143,8 @@ Public Class main
 
     Private Sub table_CellContentDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles table.CellDoubleClick
         ' editB_Click never reads e, so Nothing is passed.
-        editB_Click(sender, Nothing)
+        ' editB_Click reads SelectedRows(0), and a header cell or a Ctrl+double-click can leave none.
+        If table.SelectedRows.Count > 0 Then editB_Click(sender, Nothing)
     End Sub
 
     Private Sub table_SelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles table.SelectionChanged

@@ -111,15 +111,25 @@ Public Class ProgramTests
                  Dim edited As ChangeInformation = App.Forms.startupcheck.Changes(2)
                  Assert.Equal({"Daily", "7,45", "Fill"}, {edited.Trigger.ToString(), edited.Args, edited.Wallstyle.ToString()})
                  Assert.Equal("I2", main.table.Rows(2).Cells(0).Value)
+                 ' After a header sorts the rows (W, I2, D), Edit opens the event of the row selected.
+                 main.table.Sort(main.table.Columns(0), System.ComponentModel.ListSortDirection.Descending)
+                 main.table.ClearSelection()
+                 main.table.Rows(2).Selected = True
+                 Answering(Sub(dialog)
+                               Assert.Equal("D", add.nameT.Text)
+                               add.Cancel_Button.PerformClick()
+                           End Sub, AddressOf main.editB.PerformClick)
+                 ' A double-click that leaves no row selected (Ctrl+double-click) opens nothing and does not throw.
+                 main.table.ClearSelection()
+                 doubleClick.Invoke(main.table, {New DataGridViewCellEventArgs(0, 2)})
              End Sub)
     End Sub
 
     <Fact>
     Public Sub RemoveEventsTakesAwayTheSelectedRowsAndTheirEvents()
         OnUI(Sub()
-                 Start(New ChangeInformation(Red, WallpaperStyle.Fit, TriggerType.Logon, "", "A"),
-                       New ChangeInformation(Red, WallpaperStyle.Fit, TriggerType.Logon, "", "B"),
-                       New ChangeInformation(Red, WallpaperStyle.Fit, TriggerType.Logon, "", "C"))
+                 Dim abc = {"A", "B", "C"}.Select(Function(n) New ChangeInformation(Red, WallpaperStyle.Fit, TriggerType.Logon, "", n)).ToArray()
+                 Start(abc)
                  Dim main = App.Forms.main
                  main.table.ClearSelection()
                  main.table.Rows(0).Selected = True
@@ -128,6 +138,15 @@ Public Class ProgramTests
                  Assert.Equal({"B"}, App.Forms.startupcheck.Changes.Select(Function(c) c.Name))
                  Assert.Equal({"B"}, LoadDatabase().Select(Function(c) c.Name))
                  Assert.Equal("B", main.table.Rows.Cast(Of DataGridViewRow).Single().Cells(0).Value)
+                 ' After a header sorts the rows (C, B, A), Remove takes away the events of the rows selected.
+                 Start(abc)
+                 main = App.Forms.main
+                 main.table.Sort(main.table.Columns(0), System.ComponentModel.ListSortDirection.Descending)
+                 main.table.ClearSelection()
+                 main.table.Rows(0).Selected = True
+                 main.table.Rows(1).Selected = True
+                 main.removeB.PerformClick()
+                 Assert.Equal({"A"}, LoadDatabase().Select(Function(c) c.Name))
              End Sub)
     End Sub
 
