@@ -141,7 +141,7 @@ Public Class main
         End If
     End Sub
 
-    Private Sub table_CellContentDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles table.CellDoubleClick
+    Private Sub table_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles table.CellDoubleClick
         ' editB_Click never reads e, so Nothing is passed.
         ' editB_Click reads SelectedRows(0), and a header cell or a Ctrl+double-click can leave none.
         If table.SelectedRows.Count > 0 Then editB_Click(sender, Nothing)
